@@ -273,15 +273,6 @@ Module WebView2Loader
         End If
     End Sub
 
-    Public Async Function GetReadyEnvironment() As Task(Of CoreWebView2Environment)
-        If _initEnvTask Is Nothing Then
-            _initEnvTask = CreateEnvTaskAsync()
-        End If
-        ' Every caller awaits the same stored task and gets the same environment. If creation
-        ' faulted, each later await rethrows that same exception, because the task is kept.
-        Return Await _initEnvTask
-    End Function
-
     Private Async Function CreateEnvTaskAsync() As Task(Of CoreWebView2Environment)
         Dim options As New CoreWebView2EnvironmentOptions()
         options.AdditionalBrowserArguments = "--disable-background-networking"

@@ -202,6 +202,7 @@ Partial Public Class FormChat
 
         NogetTTnew()
         Dim nosayThread As New Thread(New ThreadStart(AddressOf NoSay))
+        nosayThread.IsBackground = True
         nosayThread.Start()
 
 
@@ -347,6 +348,7 @@ Partial Public Class FormChat
         Next
         If sjjh_nogetttnew = "true" Then
             TTnewThrad = New Thread(New ThreadStart(AddressOf GetTTnew))
+            TTnewThrad.IsBackground = True
             TTnewThrad.Start()
         End If
         clear_jhchat0 = 15
@@ -523,16 +525,16 @@ Partial Public Class FormChat
         a.Show()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         webbe.GoForward()
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         webbe.GoBack()
     End Sub
 
 
-    Private Sub ButtonGo_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonGo_Click(sender As Object, e As EventArgs) Handles ButtonGo.Click
         ShowAddrToIE()
     End Sub
 
@@ -561,7 +563,7 @@ Partial Public Class FormChat
         webbe.Navigate(nn)
     End Sub
 
-    Private Sub ComboBoxAddr_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub ComboBoxAddr_KeyDown(sender As Object, e As KeyEventArgs) Handles ComboBoxAddr.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             ShowAddrToIE()
@@ -644,13 +646,13 @@ Partial Public Class FormChat
     End Sub
 
     ''' <summary>
-    ''' Values of zero or below are raised to 1 before being multiplied by 1000.
+    ''' Waits tt seconds; values of zero or below are raised to 1.
     ''' </summary>
     Public Sub backdelay(tt As Long)
         If tt <= 0 Then
             tt = 1
         End If
-        backdelay(tt * 1000)
+        Thread.Sleep(tt * 1000)
 
     End Sub
 

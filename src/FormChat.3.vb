@@ -401,7 +401,7 @@ Partial Public Class FormChat
     End Function
     Public Sub Addtotitle(ByVal title As String)
         Try
-            Dim c As IHTMLDocument2, d As FramesCollection, frames, f As IHTMLDocument2, col As IHTMLElementCollection, col2 As IHTMLElementCollection, ele As IHTMLElement
+            Dim c As IHTMLDocument2, d As FramesCollection, frames As Object, f As IHTMLDocument2, col As IHTMLElementCollection, col2 As IHTMLElementCollection, ele As IHTMLElement
             c = CType(webbe.Document, IHTMLDocument2)
             d = c.frames : frames = d.Document.frames
             ' The target is frame index 3 of the inner frame set; any error while walking the

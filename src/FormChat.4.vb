@@ -16,7 +16,7 @@ Partial Public Class FormChat
 	''' as "a,b," with a trailing comma. "/ssss" is never stored; it shows the HTML button and
 	''' starts NpCcontrol1.
 	''' </summary>
-	Private Sub ComboBox3_KeyDown(sender As Object, e As KeyEventArgs)
+	Private Sub ComboBox3_KeyDown(sender As Object, e As KeyEventArgs) Handles ComboBox3.KeyDown
 		Dim str1 As String
 		Dim i, j, i2, j2 As Int16
 		Dim findsw As Boolean
@@ -70,10 +70,10 @@ Partial Public Class FormChat
 		If e.KeyCode = Keys.Back Then
 		End If
 	End Sub
-	Private Sub Button4_Click(sender As Object, e As EventArgs)
+	Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
 		UserScriptCtr1.Visible = True
 	End Sub
-	Private Sub Button6_Click(sender As Object, e As EventArgs)
+	Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
 		If Not NpCcontrol1.Visible Then
 			NpCcontrol1.Visible = True
 			' The key is built from the character name, so name "abc" reads "abc_npcmiss_wg", with
@@ -85,7 +85,7 @@ Partial Public Class FormChat
 			NpCcontrol1.Visible = False
 		End If
 	End Sub
-	Private Sub Panel3_DoubleClick(sender As Object, e As EventArgs)
+	Private Sub Panel3_DoubleClick(sender As Object, e As EventArgs) Handles Panel3.DoubleClick
 		If Not pkcontrol.Visible Then
 			pkcontrol.Visible = True
 		Else
@@ -98,7 +98,7 @@ Partial Public Class FormChat
 	''' With setting sjjh_nogetttnew equal to "true" (any case) and OL.GET_TT_SW off, ttnew.asp is
 	''' cancelled. jhchata.asp?t= is cancelled whenever GET_TT_SW is off, whatever the setting.
 	''' </summary>
-	Private Sub webbe_BeforeNavigate2(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_BeforeNavigate2Event)
+	Private Sub webbe_BeforeNavigate2(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_BeforeNavigate2Event) Handles webbe.BeforeNavigate2
 		Dim str1 As String = e.uRL
 		Dim str2 As String
 		str2 = Trim(LCase(ini_r_w("", "sjjh_nogetttnew", "", "", 0)))
@@ -137,7 +137,7 @@ Partial Public Class FormChat
 		Next
 		Return retstr
 	End Function
-	Private Sub webbe_DocumentComplete1(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_DocumentCompleteEvent)
+	Private Sub webbe_DocumentComplete1(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_DocumentCompleteEvent) Handles webbe.DocumentComplete
 		Dim str As String = LCase(Trim(webbe.LocationURL))
 		Dim loginsjjhchaturl As String
 		Dim MyHTML As IHTMLDocument2
@@ -308,16 +308,16 @@ Partial Public Class FormChat
 			i = i - 10
 		Loop
 	End Sub
-	Private Sub webbe_Enter(sender As Object, e As EventArgs)
+	Private Sub webbe_Enter(sender As Object, e As EventArgs) Handles webbe.Enter
 	End Sub
-	Private Sub webbe_MarginChanged(sender As Object, e As EventArgs)
+	Private Sub webbe_MarginChanged(sender As Object, e As EventArgs) Handles webbe.MarginChanged
 	End Sub
 	''' <summary>
 	''' Does nothing while disable_showalert is empty. Otherwise, on every navigation, it nulls
 	''' alert, confirm and showModalDialog in the parent's work and talk frames, plus window.open in
 	''' the current window.
 	''' </summary>
-	Private Sub webbe_NavigateComplete2(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_NavigateComplete2Event)
+	Private Sub webbe_NavigateComplete2(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_NavigateComplete2Event) Handles webbe.NavigateComplete2
 		Dim str As String
 		Dim DISABLE_JS As Object
 		If ini_r_w("", "disable_showalert", "", "", 0) = "" Then
@@ -335,7 +335,7 @@ Partial Public Class FormChat
 	''' browser's Application back through ppDisp makes the page open inside that form. WindowName
 	''' stays unset, so TitleChange and WindowClosing treat it as an ordinary window.
 	''' </summary>
-	Private Sub webbe_NewWindow2(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_NewWindow2Event)
+	Private Sub webbe_NewWindow2(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_NewWindow2Event) Handles webbe.NewWindow2
 		'把新打开的窗体作为子窗体 
 		Dim newformx As New FormChat()
 		newformx.FormICO = FormICO
@@ -353,7 +353,7 @@ Partial Public Class FormChat
 	''' An empty title becomes "无标题". The chat window keeps a fixed caption, but the menu entry
 	''' always gets the page title.
 	''' </summary>
-	Private Sub webbe_TitleChange(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_TitleChangeEvent)
+	Private Sub webbe_TitleChange(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_TitleChangeEvent) Handles webbe.TitleChange
 		Dim str1 As String = e.text
 		If str1 = "" Then
 			str1 = "无标题"
@@ -368,7 +368,7 @@ Partial Public Class FormChat
 	''' <summary>
 	''' A page closing its window closes the form only when it is neither "chat" nor "welcome".
 	''' </summary>
-	Private Sub webbe_WindowClosing(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_WindowClosingEvent)
+	Private Sub webbe_WindowClosing(sender As Object, e As AxSHDocVw.DWebBrowserEvents2_WindowClosingEvent) Handles webbe.WindowClosing
 		If WindowName <> "chat" And WindowName <> "welcome" Then
 			Me.Close()
 		End If
@@ -379,7 +379,7 @@ Partial Public Class FormChat
 	''' interval of 3 or less becomes 3, so "2" and "10" give time_max 3 and cs_max 10. Unchecking
 	''' stops Timer1 and shows the current OL values.
 	''' </summary>
-	Private Sub CheckBox3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub CheckBox3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox3.CheckedChanged
 		OL.autosay_Sw = CheckBox3.Checked
 		If CheckBox3.Checked Then
 			If TextBox1.Text = "" Or Len(TextBox1.Text) = 0 Then
@@ -447,14 +447,14 @@ Partial Public Class FormChat
     ''' <summary>
     ''' Both the target and the message must be present before SayASP is called.
     ''' </summary>
-    Private Sub Button7_Click(sender As Object, e As EventArgs)
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         If ComboBox1.Text = "" Or ComboBox3.Text = "" Then
             addmsg("发言内容不能为空！")
             Exit Sub
         End If
         SayASP(ComboBox1.Text, ComboBox3.Text)
     End Sub
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         Try
             Dim val_ As String
             val_ = ComboBox1.Items(ComboBox1.SelectedIndex)
@@ -463,7 +463,7 @@ Partial Public Class FormChat
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox3.SelectedIndexChanged
         Try
             Dim val_ As String
             val_ = Trim(ComboBox3.Items(ComboBox3.SelectedIndex))

@@ -10,7 +10,7 @@ Partial Public Class FormChat
     ''' Example: with a max of 5 and a count of 2, messages go out on ticks 5 and 10. On tick 10
     ''' StopAutoSay22 is asked for first, and that last message is still said.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
         OL.autosay_time -= 1
 
@@ -80,15 +80,15 @@ Partial Public Class FormChat
             End SyncLock
         End If
     End Sub
-    Private Sub Button8_Click(sender As Object, e As EventArgs)
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click, Button36.Click
         BackWork("/练功$ 拼命")
     End Sub
 
-    Private Sub Button9_Click(sender As Object, e As EventArgs)
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click, Button37.Click
         BackWork("/练功$ 轻功")
     End Sub
 
-    Private Sub Panel1_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub Panel1_Paint(sender As Object, e As PaintEventArgs) Handles Panel1.Paint
 
     End Sub
 
@@ -263,7 +263,7 @@ Partial Public Class FormChat
     ''' Disabled while working and re-enabled only while OL.rndsj is True. Every 3600 ticks it posts
     ''' a reminder to switch the feature off when away.
     ''' </summary>
-    Private Sub Timer2_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         Static LastNum As Long = 0
         Timer2.Enabled = False
         Me.Invoke(New rndsj_funcok(AddressOf rndsj_funcok2))
@@ -281,7 +281,7 @@ Partial Public Class FormChat
     ''' startup folder. A non-numeric index raises a conversion error, which is shown in a message
     ''' box.
     ''' </summary>
-    Private Sub ButtonGetHtml_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonGetHtml_Click(sender As Object, e As EventArgs) Handles ButtonGetHtml.Click
         Try
             Dim ds As mshtml.IHTMLDocument2 = webbe.Document
             Dim xtregs = ds.frames
@@ -308,17 +308,17 @@ Partial Public Class FormChat
         End Try
     End Sub
 
-    Private Sub CheckBoxBGsend_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxBGsend_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxBGsend.CheckedChanged
         ' Background sending is mirrored to CheckBox3 so both controls show the same state.
         OL.send_to_bg = CheckBoxBGsend.Checked
         CheckBox3.Checked = CheckBoxBGsend.Checked
     End Sub
 
-    Private Sub NpCcontrol1_Load(sender As Object, e As EventArgs)
+    Private Sub NpCcontrol1_Load(sender As Object, e As EventArgs) Handles NpCcontrol1.Load
 
     End Sub
 
-    Private Sub TextBox1_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub TextBox1_MouseClick(sender As Object, e As MouseEventArgs) Handles TextBox1.MouseClick
 
     End Sub
 
@@ -327,7 +327,7 @@ Partial Public Class FormChat
     ''' is turned on and the countdown is set, so the next send comes after that many Timer1 ticks.
     ''' Example: entering 1 gives 3.
     ''' </summary>
-    Private Sub TextBox1_MouseDoubleClick(sender As Object, e As MouseEventArgs)
+    Private Sub TextBox1_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles TextBox1.MouseDoubleClick
         Dim zg As New FormInputBox
         zg.Label1.Text = "在多少秒后启动："
         zg.Button1.Text = "确定"
@@ -343,7 +343,7 @@ Partial Public Class FormChat
         OL.autosay_time = lo
     End Sub
 
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
 
     End Sub
 
@@ -352,7 +352,7 @@ Partial Public Class FormChat
     ''' the frame count. An index above 11 dumps the top-level document. The HTML is also shown in
     ''' FormDebug.
     ''' </summary>
-    Private Sub Button3_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button3_Click_1(sender As Object, e As EventArgs) Handles Button3.Click
         Try
             Dim ds As mshtml.IHTMLDocument2 = webbe.Document
             Dim xtregs = ds.frames
@@ -383,17 +383,17 @@ Partial Public Class FormChat
         End Try
     End Sub
 
-    Private Sub TextBox2_MouseDoubleClick(sender As Object, e As MouseEventArgs)
+    Private Sub TextBox2_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles TextBox2.MouseDoubleClick
         ' Only the display changes here; OL.autosay_cs is untouched, so the next Timer1 tick
         ' overwrites the box.
         TextBox2.Text = "99"
     End Sub
 
-    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles TextBox2.TextChanged
 
     End Sub
 
-    Private Sub CheckBox_Htm_Auto_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_Htm_Auto_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Htm_Auto.CheckedChanged
         If CheckBox_Htm_Auto.Checked = True Then
             ' Checked expands Panel2 to 139 pixels; unchecked collapses it to 29.
             Panel2.Height = 139
@@ -402,14 +402,14 @@ Partial Public Class FormChat
         End If
     End Sub
 
-    Private Sub Timer3_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
         ' Runs once. Through WritetoMsg1OK it writes a script that clears the parent.jhchat
         ' interval.
         Timer3.Enabled = False
         Me.Invoke(New WritetoMsg0(AddressOf WritetoMsg1OK), "<SCRIPT language=Javascript>clearInterval(parent.jhchat);</script>")
     End Sub
 
-    Private Sub Panel3_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub Panel3_Paint(sender As Object, e As PaintEventArgs) Handles Panel3.Paint
 
     End Sub
     ''' <summary>
@@ -420,7 +420,7 @@ Partial Public Class FormChat
         Dim ds As mshtml.IHTMLDocument2 = webbe.Document
         QCT_Html = CType(ds.all(0), Object).outerHTML
     End Sub
-    Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox2.CheckedChanged
         ' Each check clears QCT_Html and starts a new thread running qct_main. Unchecking sets
         ' Run_state to False, which ends the loop at its next test.
         Run_state = CheckBox2.Checked
@@ -492,7 +492,7 @@ Partial Public Class FormChat
         End While
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs)
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         ' Toggles whether DongwuControl1 is shown.
         If DongwuControl1.Visible = False Then
             DongwuControl1.Visible = True

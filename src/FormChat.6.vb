@@ -13,7 +13,7 @@ Partial Public Class FormChat
 
     'chromium内核默认无法捕获键盘事件，只能采用键盘钩子来监控了
     'webbrowser，ie内核可以采用在webbrowser控件的onkeydown事件中模拟tab按键获取csharp的键盘事件，可惜chromium内核webview2-1.0取消了对tab键的返回
-    Private Sub MyKeyBoardHook_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub MyKeyBoardHook_KeyDown(sender As Object, e As KeyEventArgs) Handles MyKeyBoardHook.KeyDown
         keyDownDo(e)
     End Sub
 
@@ -47,10 +47,10 @@ Partial Public Class FormChat
 
             Dim gg As String() = listkj.Split(vbCrLf)
             Dim kjfile = ""
-            ' Each line of dongwu_control_hotkey is an id. The first id whose composed entry
+            ' Each line of dongwu_control_hotkey is an id. The first id whose stored key name
             ' equals keystr wins, and the rest are not checked.
             For Each oneline In gg
-                If ("dongwu_control_hotkey_str" & ini_r("dongwu_control_hotkey_temp" & oneline, "", 1)) = keystr Then
+                If ini_r("dongwu_control_hotkey_temp" & oneline, "", 1) = keystr Then
                     kjfile = ini_r("dongwu_control_hotkey_do" & oneline, "", 1)
                     Exit For
                 End If
@@ -165,7 +165,7 @@ Partial Public Class FormChat
         End If
     End Sub
 
-    Private Sub tool_butt_hide_Click(sender As Object, e As EventArgs)
+    Private Sub tool_butt_hide_Click(sender As Object, e As EventArgs) Handles tool_butt_hide.Click
         Panel5.Visible = False
         ' Puts the restore icon at the bottom edge of the browser, 310 px plus the icon's width in
         ' from its right edge.
@@ -173,7 +173,7 @@ Partial Public Class FormChat
         PictureBox1.Visible = True
     End Sub
 
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs)
+    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
         ' Pict_isMove is set by any drag, so releasing after a drag does not reopen the panel.
         ' Only a still click does.
         If Pict_isMove = False Then
@@ -186,7 +186,7 @@ Partial Public Class FormChat
     ''' Saves the icon's location and the screen-space mouse position as the base for the drag
     ''' arithmetic in MouseMove.
     ''' </summary>
-    Private Sub PictureBox1_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub PictureBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseDown
         If e.Button = MouseButtons.Left Then
             Pict_isMouseDown = True
             Pict_isMove = False
@@ -195,7 +195,7 @@ Partial Public Class FormChat
         End If
     End Sub
 
-    Private Sub PictureBox1_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub PictureBox1_MouseMove(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseMove
         Dim xOffset As Integer = 0
         Dim yOffset As Integer = 0
         If Pict_isMouseDown Then
@@ -215,11 +215,11 @@ Partial Public Class FormChat
         End If
     End Sub
 
-    Private Sub PictureBox1_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub PictureBox1_MouseUp(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseUp
         Pict_isMouseDown = False
     End Sub
 
-    Private Sub PictureBox1_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub PictureBox1_Paint(sender As Object, e As PaintEventArgs) Handles PictureBox1.Paint
         Dim borderColor As Color = System.Drawing.Color.FromArgb(51, 142, 255)
         Dim borderWidth As Integer = 1
         Using pen As System.Drawing.Pen = New System.Drawing.Pen(borderColor, borderWidth)
@@ -400,7 +400,7 @@ Partial Public Class FormChat
 
 
 #Region "快捷按钮和焚香"
-    Private Sub Button35_Click(sender As Object, e As EventArgs)
+    Private Sub Button35_Click(sender As Object, e As EventArgs) Handles Button35.Click
         ' Toggles the settings control that holds the quick-button texts and scripts.
         If DongwuControl1.Visible = False Then
             DongwuControl1.Visible = True
@@ -410,7 +410,8 @@ Partial Public Class FormChat
     End Sub
 
     Sub updateButtName()
-        Dim zbut() = ControlExtensions.Descendants(Panel5).Where(Function(c) TypeOf c Is Button).ToArray
+        DongwuControl1.updateButtName()
+        Dim zbut() = ControlExtensions.Descendants(Panel5).Where(Function(c) TypeOf c Is Button AndAlso c.Name.StartsWith("Button_kj")).ToArray
         For Each cc In zbut
             If TypeOf cc Is Button Then
                 Dim butt As Button = cc
@@ -494,7 +495,7 @@ Partial Public Class FormChat
         setTowho(lb.Text)
     End Sub
 
-    Private Sub Button_kj1_Click(sender As Object, e As EventArgs)
+    Private Sub Button_kj1_Click(sender As Object, e As EventArgs) Handles Button_kj1.Click, Button_kj2.Click, Button_kj3.Click, Button_kj4.Click, Button_kj5.Click, Button_kj6.Click, Button_kj7.Click, Button_kj8.Click, Button_kj9.Click, Button_kj10.Click, Button_kj11.Click, Button_kj12.Click, Button_kj33.Click, Button_kj34.Click, Button_kj35.Click, Button_kj36.Click, Button_kj37.Click, Button_kj38.Click, Button_kj39.Click, Button_kj40.Click, Button_kj46.Click, Button_kj96.Click, Button_kj97.Click, Button_kj98.Click, Button_kj99.Click, Button_kj100.Click, Button_kj101.Click, Button_kj102.Click, Button_kj103.Click, Button_kj104.Click, Button_kj105.Click, Button_kj106.Click, Button_kj107.Click, Button_kj109.Click, Button_kj110.Click, Button_kj111.Click
         Dim kjbutt As Button = sender
         ' A handler shared by every quick button, which takes its id from the button name.
         Dim id = Replace(kjbutt.Name, "Button_kj", "")
@@ -515,7 +516,7 @@ Partial Public Class FormChat
         Button_huanfang.Tag = ini_r_user("dongwu_huanfang", "", False)
     End Sub
 
-    Private Sub Button_huifang_Click(sender As Object, e As EventArgs)
+    Private Sub Button_huifang_Click(sender As Object, e As EventArgs) Handles Button_huifang.Click, Button_huanfang.Click
         Dim butt As Button = sender
         ' Runs the button's own Tag script, then the optional follow-up script chosen by the
         ' button name.
@@ -543,7 +544,7 @@ Partial Public Class FormChat
     ''' </summary>
     Sub EnterChat(Optional isfh As Boolean = False)
         FormICO.load_configdata()
-        OL.cookies = userdata.ReadData("cookies")
+        OL.cookies = ini_r_user("cookies", "", False)
         setCookies2(OL.cookies)
         Dim ishttps As Boolean = ini_r("sjjh_ishttps", "False", False)
         webbe1.CoreWebView2.Navigate("http" & IIf(ishttps, "s", "") & "://" & JH_Data.host & GetINI("jh_loginchaturl", ""))
@@ -563,17 +564,18 @@ Partial Public Class FormChat
         Next
         ' Written as CRLF followed by "a=1;b=2;", the form that setCookies2 reads back.
         ini_w_user("cookies", vbCrLf & sb.ToString)
+        OL.cookies = sb.ToString
     End Function
-    Private Sub Button_jinru_Click(sender As Object, e As EventArgs)
+    Private Sub Button_jinru_Click(sender As Object, e As EventArgs) Handles Button_jinru.Click
         EnterChat()
     End Sub
-    Private Sub Button_xiaotui_Click(sender As Object, e As EventArgs)
+    Private Sub Button_xiaotui_Click(sender As Object, e As EventArgs) Handles Button_xiaotui.Click
         ' Sends the leave command, then blanks the page so the room is no longer shown.
         BackWork("/退聊天室$")
         webbe1.CoreWebView2.Navigate("about:blank")
     End Sub
 
-    Private Sub webbe1_NavigationCompleted(sender As Object, e As CoreWebView2NavigationCompletedEventArgs)
+    Private Sub webbe1_NavigationCompleted(sender As Object, e As CoreWebView2NavigationCompletedEventArgs) Handles webbe1.NavigationCompleted
         Dim urlstr = webbe1.Source.ToString
         ' A landing on either error page, with auto-revive checked, sends a revive request through
         ' jhserver.
@@ -589,24 +591,24 @@ Partial Public Class FormChat
             saveCookies()
         End If
     End Sub
-    Private Sub Button28_Click(sender As Object, e As EventArgs)
+    Private Sub Button28_Click(sender As Object, e As EventArgs) Handles Button28.Click
         FormICO.jhserver.AddSend(OL.name, "fuhuo", "")
     End Sub
 
     Sub setBiguan()
         BackWork("/练功$ 出关")
     End Sub
-    Private Sub Button29_Click(sender As Object, e As EventArgs)
+    Private Sub Button29_Click(sender As Object, e As EventArgs) Handles Button29.Click
         setBiguan()
     End Sub
-    Private Sub CheckBox4_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox4_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox4.CheckedChanged
         ' The isInit guard keeps the initial loading of the checkbox from writing its value back.
         If isInit = True Then
             ini_r_w("", "fromchat_autofuhuo", "", CheckBox4.Checked, 1)
         End If
     End Sub
 
-    Private Sub CheckBox5_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox5_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox5.CheckedChanged
         If isInit = True Then
             ini_r_w("", "fromchat_autofuhuo_chuguan", "", CheckBox5.Checked, 1)
         End If

@@ -117,7 +117,7 @@ Partial Public Class FormChat
     ''' The Tag carries the quick-action index, so "Button_kj" plus that index finds the button
     ''' inside Panel5 whose caption is logged before the action runs.
     ''' </summary>
-    Sub Timer_kj_Tick(sender As Object, e As EventArgs)
+    Sub Timer_kj_Tick(sender As Object, e As EventArgs) Handles Timer_kj.Tick
         Dim i As Object
         i = Timer_kj.Tag
         addLog("【自动快捷触发】" & Me.FindControlByName(Of Button)("Button_kj" & i, Panel5, True).Text)
@@ -133,7 +133,7 @@ Partial Public Class FormChat
     ''' Draws a 1-pixel grey (180,180,180) line along the right edge and the bottom edge. With
     ''' topOffset at 0, the coordinates are Panel8.Width and Panel8.Height themselves.
     ''' </summary>
-    Private Sub Panel8_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Panel8_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel8.Paint
         Dim penBrush As Color = Color.FromArgb(180, 180, 180)
         Dim penWidth As Integer = 1
         Dim topOffset As Integer = 0
@@ -157,15 +157,15 @@ Partial Public Class FormChat
     ''' <summary>
     ''' Shows or hides Panel8 on each click.
     ''' </summary>
-    Private Sub Button10_Click(sender As Object, e As EventArgs)
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         Panel8.Visible = Not Panel8.Visible
     End Sub
 
-    Private Sub Button12_Click(sender As Object, e As EventArgs)
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         BackWork("/练功$ 出关")
     End Sub
 
-    Private Sub Button11_Click(sender As Object, e As EventArgs)
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         BackWork("/练功$ 闭关")
     End Sub
 
@@ -173,7 +173,7 @@ Partial Public Class FormChat
     ''' Forces a repaint so the edge lines follow the new width and height instead of staying at the
     ''' old size.
     ''' </summary>
-    Private Sub Panel8_Resize(sender As Object, e As EventArgs)
+    Private Sub Panel8_Resize(sender As Object, e As EventArgs) Handles Panel8.Resize
         Panel8.Invalidate()
     End Sub
 
@@ -230,14 +230,14 @@ Partial Public Class FormChat
     End Sub
 
     '冷却时间     
-    Private Sub Timer_kjbutt_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_kjbutt_Tick(sender As Object, e As EventArgs) Handles Timer_kjbutt.Tick
         ' Re-enables all quick buttons once, then stops the timer, so another cooldown needs
         ' Timer_kjbutt to be started again.
         setKjButtsEnable(True)
         Timer_kjbutt.Enabled = False
     End Sub
 
-    Private Sub Timer_systime_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_systime_Tick(sender As Object, e As EventArgs) Handles Timer_systime.Tick
         Label_systime.Text = Date.Now.ToString()
 
     End Sub
@@ -284,7 +284,7 @@ Partial Public Class FormChat
     ''' <summary>
     ''' Shows or hides the log panel on each click.
     ''' </summary>
-    Private Sub Button_rizhi_Click(sender As Object, e As EventArgs)
+    Private Sub Button_rizhi_Click(sender As Object, e As EventArgs) Handles Button_rizhi.Click
         Panel9.Visible = Not Panel9.Visible
     End Sub
 End Class

@@ -157,21 +157,22 @@ Partial Public Class dongwuControl
     Private Sub GroupBox1_Enter(sender As Object, e As EventArgs) Handles GroupBox1.Enter
 
     End Sub
-    Private Sub Button0_Click(sender As Object, e As EventArgs)
+    Private Sub Button0_Click(sender As Object, e As EventArgs) Handles Button0.Click
         ' Opens the dialog modally; the chat form refreshes only after it closes.
         Dim k = New Formkjmd
         k.ShowDialog()
         formchat.updateKjmdName()
     End Sub
 
-    Private Sub Button17_Click(sender As Object, e As EventArgs)
+    Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
         Dim k = New FormHuifangSet
+        k.dongwulock = UserDongwuLock1
         k.ShowDialog()
         formchat.huifangInit()
     End Sub
 
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged, CheckBox2.CheckedChanged, CheckBox3.CheckedChanged, CheckBox4.CheckedChanged, CheckBox5.CheckedChanged, CheckBox6.CheckedChanged, CheckBox7.CheckedChanged, CheckBox8.CheckedChanged, CheckBox9.CheckedChanged, CheckBox10.CheckedChanged, CheckBox11.CheckedChanged, CheckBox12.CheckedChanged
         If isInit = False Then Exit Sub
         Dim c As CheckBox = CType(sender, CheckBox)
         ' A Boolean converted to a String is stored as "True" or "False".
@@ -191,7 +192,7 @@ Partial Public Class dongwuControl
         End If
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged, ComboBox2.SelectedIndexChanged, ComboBox3.SelectedIndexChanged, ComboBox4.SelectedIndexChanged, ComboBox5.SelectedIndexChanged, ComboBox6.SelectedIndexChanged, ComboBox7.SelectedIndexChanged, ComboBox8.SelectedIndexChanged, ComboBox9.SelectedIndexChanged, ComboBox10.SelectedIndexChanged, ComboBox11.SelectedIndexChanged, ComboBox12.SelectedIndexChanged
         If isInit = False Then Exit Sub
         Dim txtBox As ComboBox = CType(sender, ComboBox)
         Dim n As String = txtBox.Text
