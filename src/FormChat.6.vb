@@ -419,11 +419,12 @@ Partial Public Class FormChat
                 ' Each Button in Panel5 is matched to its settings boxes by the number after
                 ' "Button_kj". For example, Button_kj5 takes its text from TextBox17 and its
                 ' script from TextBox5, while Button_kj15 uses TextBox20015 and TextBox10015.
+                ' Row 1's scripts are looked up in GroupBox2: the fight tab's target box is also TextBox1.
                 Dim tmpTextBox As TextBox = FindControlByName(Of TextBox)(IIf(CInt(idc) > 12, "TextBox200" & idc, "TextBox" & (12 + idc)), DongwuControl1.TabControl1)
                 If tmpTextBox IsNot Nothing Then
                     butt.Text = tmpTextBox.Text
                 End If
-                Dim tmpTextBox2 As TextBox = FindControlByName(Of TextBox)(IIf(CInt(idc) > 12, "TextBox100" & idc, "TextBox" & idc), DongwuControl1.TabControl1)
+                Dim tmpTextBox2 As TextBox = FindControlByName(Of TextBox)(IIf(CInt(idc) > 12, "TextBox100" & idc, "TextBox" & idc), IIf(CInt(idc) > 12, DongwuControl1.TabControl1, DongwuControl1.GroupBox2))
                 If tmpTextBox2 IsNot Nothing Then
                     butt.Tag = tmpTextBox2.Text
                 End If
