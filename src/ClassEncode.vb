@@ -89,7 +89,7 @@ Public Class ClassEncode
             End Try
             p = lineEnd + 2
             If size = 0 Then
-                complete = True
+                complete = FindCrLf(raw, p, False) >= 0 ''最后一块之后还有一个空行
                 Exit Do
             End If
             Dim n As Integer = Math.Min(size, raw.Length - p)

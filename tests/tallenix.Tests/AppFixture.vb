@@ -78,6 +78,25 @@ Public Class AppFixture
         Thread.Sleep(300)
     End Sub
 
+    ''' <summary>另一个帐号从网页进入聊天室，返回它的 cookie（jhsid=...）。</summary>
+    Public Function OtherLogin(ByVal name As String) As String
+        Dim req As Net.HttpWebRequest = Net.WebRequest.Create("http://" & JH_Data.host & "/chat/jhchat.asp?name=" & Uri.EscapeDataString(name))
+        Using resp As Net.WebResponse = req.GetResponse()
+            Return Split(resp.Headers("Set-Cookie"), ";")(0)
+        End Using
+    End Function
+
+    ''' <summary>另一个帐号带着 cookie 请求 path（有 body 时 POST）。</summary>
+    Public Function OtherGet(ByVal cookie As String, ByVal path As String, Optional ByVal body As String = Nothing) As String
+        Using wc As New Net.WebClient
+            wc.Encoding = Text.Encoding.GetEncoding("GB2312")
+            wc.Headers.Add("Cookie", cookie)
+            If body Is Nothing Then Return wc.DownloadString("http://" & JH_Data.host & path)
+            wc.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
+            Return wc.UploadString("http://" & JH_Data.host & path, body)
+        End Using
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Site.StopSite()
     End Sub
