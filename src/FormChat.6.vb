@@ -45,7 +45,7 @@ Partial Public Class FormChat
             Dim listkj As String = ini_r("dongwu_control_hotkey", "", 1)
 
 
-            Dim gg As String() = listkj.Split(vbCrLf)
+            Dim gg As String() = Split(listkj, vbCrLf)
             Dim kjfile = ""
             ' Each line of dongwu_control_hotkey is an id. The first id whose stored key name
             ' equals keystr wins, and the rest are not checked.
