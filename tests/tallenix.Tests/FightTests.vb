@@ -30,6 +30,19 @@ Public Class FightTests
     End Sub
 
     <Fact>
+    Public Sub FightTabButtonsRunTheQuickActions()
+        Dim n As Integer = app.Hits("/chat/save.asp")
+        app.UI(Sub()
+                   app.Chat.Button35.PerformClick()
+                   app.Chat.DongwuControl1.TabControl1.SelectedIndex = 0
+                   app.Chat.DongwuControl1.UserDongwuLock1.Button3.PerformClick()
+                   app.Chat.Button35.PerformClick()
+               End Sub)
+        Assert.Equal("存点", app.UI(Function() app.Chat.DongwuControl1.UserDongwuLock1.Button3.Text))
+        Assert.True(app.WaitFor(Function() app.Hits("/chat/save.asp") > n))
+    End Sub
+
+    <Fact>
     Public Sub NameListIsSavedShownAndSetsTheReceiver()
         app.Enter()
         app.UI(Sub()

@@ -125,6 +125,9 @@ Public Class QuickTests
 
     <Fact>
     Public Sub IfSaysOnlyWhenTheStatusMeetsTheCondition()
+        app.Enter()
+        app.Chat.Get_zt()
+        Assert.Equal(1000, app.Chat.JHZT.Tl)
         Dim zt As New Zt_Type
         zt.yl = 800
         app.Chat.JHZT = zt
