@@ -78,6 +78,30 @@ Public Class AppFixture
         Thread.Sleep(300)
     End Sub
 
+    ''' <summary>打开设置面板的第 tab 页，做 a，再关上面板。</summary>
+    Public Sub OnSettings(ByVal tab As Integer, ByVal a As Action)
+        UI(Sub()
+               Chat.Button35.PerformClick()
+               Chat.DongwuControl1.TabControl1.SelectedIndex = tab
+               a()
+               Chat.Button35.PerformClick()
+           End Sub)
+    End Sub
+
+    ''' <summary>点设置面板"热键1"页上的按钮，返回它打开的对话框（对话框关了才关面板）。</summary>
+    Public Function OpenDialog(Of T As Form)(ByVal button As Button) As T
+        UI(Sub()
+               Chat.Button35.PerformClick()
+               Chat.DongwuControl1.TabControl1.SelectedIndex = 1
+               button.BeginInvoke(New MethodInvoker(Sub()
+                                                        button.PerformClick()
+                                                        Chat.Button35.PerformClick()
+                                                    End Sub))
+           End Sub)
+        WaitFor(Function() UI(Function() Application.OpenForms.OfType(Of T).Any()))
+        Return UI(Function() Application.OpenForms.OfType(Of T).First())
+    End Function
+
     ''' <summary>另一个帐号从网页进入聊天室，返回它的 cookie（jhsid=...）。</summary>
     Public Function OtherLogin(ByVal name As String) As String
         Dim req As Net.HttpWebRequest = Net.WebRequest.Create("http://" & JH_Data.host & "/chat/jhchat.asp?name=" & Uri.EscapeDataString(name))

@@ -49,12 +49,7 @@ Public Class BrowserTests
         app.Enter()
         Dim cookies = Function() app.UI(Function() app.Chat.webbe1.CoreWebView2.CookieManager.GetCookiesAsync(JH_Data.host)).Result.Count
         Assert.True(cookies() > 0)
-        app.UI(Sub()
-                   app.Chat.Button35.PerformClick()
-                   app.Chat.DongwuControl1.TabControl1.SelectedIndex = 1
-                   app.Chat.DongwuControl1.Button_clearWeb.PerformClick()
-                   app.Chat.Button35.PerformClick()
-               End Sub)
+        app.OnSettings(1, Sub() app.Chat.DongwuControl1.Button_clearWeb.PerformClick())
         Assert.True(app.WaitFor(Function() cookies() = 0))
         Assert.Contains("【浏览器】缓存已清理", app.LogText())
     End Sub

@@ -13,31 +13,19 @@ Public Class FightTests
     <Fact>
     Public Sub StaminaListFollowsTheOnlineList()
         app.Enter()
-        app.UI(Sub()
-                   app.Chat.Button35.PerformClick()
-                   app.Chat.DongwuControl1.TabControl1.SelectedIndex = 0
-                   app.Chat.DongwuControl1.UserDongwuLock1.Button1.PerformClick()
-               End Sub)
+        app.OnSettings(0, Sub() app.Chat.DongwuControl1.UserDongwuLock1.Button1.PerformClick())
         Dim other As String = app.OtherLogin("玩家丁")
         Assert.True(app.WaitFor(Function() Names().Contains("玩家甲") AndAlso Names().Contains("玩家丁")))
         Assert.Equal(CStr(Names().Length), app.UI(Function() app.Chat.DongwuControl1.Label27.Text))
         app.OtherGet(other, "/chat/exitlt.asp")
         Assert.True(app.WaitFor(Function() Not Names().Contains("玩家丁")))
-        app.UI(Sub()
-                   app.Chat.DongwuControl1.UserDongwuLock1.Button1.PerformClick()
-                   app.Chat.Button35.PerformClick()
-               End Sub)
+        app.OnSettings(0, Sub() app.Chat.DongwuControl1.UserDongwuLock1.Button1.PerformClick())
     End Sub
 
     <Fact>
     Public Sub FightTabButtonsRunTheQuickActions()
         Dim n As Integer = app.Hits("/chat/save.asp")
-        app.UI(Sub()
-                   app.Chat.Button35.PerformClick()
-                   app.Chat.DongwuControl1.TabControl1.SelectedIndex = 0
-                   app.Chat.DongwuControl1.UserDongwuLock1.Button3.PerformClick()
-                   app.Chat.Button35.PerformClick()
-               End Sub)
+        app.OnSettings(0, Sub() app.Chat.DongwuControl1.UserDongwuLock1.Button3.PerformClick())
         Assert.Equal("存点", app.UI(Function() app.Chat.DongwuControl1.UserDongwuLock1.Button3.Text))
         Assert.True(app.WaitFor(Function() app.Hits("/chat/save.asp") > n))
     End Sub
@@ -45,19 +33,12 @@ Public Class FightTests
     <Fact>
     Public Sub NameListIsSavedShownAndSetsTheReceiver()
         app.Enter()
+        Dim dlg As Formkjmd = app.OpenDialog(Of Formkjmd)(app.Chat.DongwuControl1.Button0)
         app.UI(Sub()
-                   app.Chat.Button35.PerformClick()
-                   app.Chat.DongwuControl1.TabControl1.SelectedIndex = 1
-                   app.Chat.DongwuControl1.Button0.BeginInvoke(New MethodInvoker(AddressOf app.Chat.DongwuControl1.Button0.PerformClick))
-               End Sub)
-        Assert.True(app.WaitFor(Function() app.UI(Function() Application.OpenForms.OfType(Of Formkjmd).Any())))
-        app.UI(Sub()
-                   Dim dlg As Formkjmd = Application.OpenForms.OfType(Of Formkjmd).First()
                    dlg.TextBox1.Text = "张三" & vbCrLf & "李四"
                    dlg.Button1.PerformClick()
                End Sub)
         app.UI(Sub()
-                   app.Chat.Button35.PerformClick()
                    If Not app.Chat.Panel8.Visible Then app.Chat.Button10.PerformClick()
                End Sub)
         Dim links = Function() app.UI(Function() app.Chat.Panel8.Controls.OfType(Of LinkLabel).Where(Function(l) l.Visible).ToArray())

@@ -64,14 +64,8 @@ Public Class QuickTests
     <Fact>
     Public Sub HuifangAndHuanfangRunTheScriptsSetInTheDialog()
         app.Enter()
+        Dim dlg As FormHuifangSet = app.OpenDialog(Of FormHuifangSet)(app.Chat.DongwuControl1.Button17)
         app.UI(Sub()
-                   app.Chat.Button35.PerformClick()
-                   app.Chat.DongwuControl1.TabControl1.SelectedIndex = 1
-                   app.Chat.DongwuControl1.Button17.BeginInvoke(New MethodInvoker(AddressOf app.Chat.DongwuControl1.Button17.PerformClick))
-               End Sub)
-        Assert.True(app.WaitFor(Function() app.UI(Function() Application.OpenForms.OfType(Of FormHuifangSet).Any())))
-        app.UI(Sub()
-                   Dim dlg As FormHuifangSet = Application.OpenForms.OfType(Of FormHuifangSet).First()
                    dlg.TextBox1.Text = "/说话$ 大家&huifang-test"
                    dlg.TextBox2.Text = "/说话$ 大家&huanfang-test"
                    dlg.TextBox3.Text = "/寻宝$"
@@ -79,7 +73,6 @@ Public Class QuickTests
                    dlg.Button1.PerformClick()
                End Sub)
         Assert.True(app.WaitFor(Function() app.UI(Function() CStr(app.Chat.Button_huanfang.Tag)) = "/说话$ 大家&huanfang-test"))
-        app.UI(Sub() app.Chat.Button35.PerformClick())
         Dim hunt As Integer = app.Hits("/work/adv/mjh.asp")
         Dim save As Integer = app.Hits("/chat/save.asp")
         app.UI(Sub() app.Chat.Button_huifang.PerformClick())
