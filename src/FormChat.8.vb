@@ -1,6 +1,4 @@
-Imports System.Threading
 Imports mshtml
-Imports Microsoft.Web.WebView2.Core
 
 Partial Public Class FormChat
     Inherits System.Windows.Forms.Form
@@ -15,6 +13,7 @@ Partial Public Class FormChat
         updateButtName()
         updateKjmdName()
         huifangInit()
+        DongwuControl1.UserDongwuLock1.huifangInit()
         updateKjyc()
         For Each cmd As String In Split(ini_r_w("", "jhchat_act_cmd_list", "", "", 0), ",")
             If cmd <> "" Then ComboBox3.Items.Add(cmd)

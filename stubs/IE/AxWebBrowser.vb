@@ -1,4 +1,4 @@
-' 替身：IE 浏览器控件（Windows 的 COM 控件，这里没有）。没有渲染：导航时只按顺序发出事件，文档是空的。
+' 替身 (stand-in)：IE 浏览器控件（Windows 的 COM 控件，这里没有）。没有渲染：导航时只按顺序发出事件，文档是空的。
 Namespace AxSHDocVw
 
     Public Class AxWebBrowser

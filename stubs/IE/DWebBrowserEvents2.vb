@@ -1,4 +1,4 @@
-' 替身：IE 浏览器控件的事件参数和事件类型（Windows 的 COM，这里没有）。
+' 替身 (stand-in)：IE 浏览器控件的事件参数和事件类型（Windows 的 COM，这里没有）。
 Namespace AxSHDocVw
 
     Public Delegate Sub DWebBrowserEvents2_BeforeNavigate2EventHandler(ByVal sender As Object, ByVal e As DWebBrowserEvents2_BeforeNavigate2Event)

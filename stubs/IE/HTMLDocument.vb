@@ -1,4 +1,4 @@
-' 替身：IE 的空文档（没有 DOM：集合都是空的，cookie 为 ""）。
+' 替身 (stand-in)：IE 的空文档（没有 DOM：集合都是空的，cookie 为 ""）。
 Namespace mshtml
 
     Public Class HTMLDocument

@@ -1,4 +1,4 @@
-' 替身：IE 文档的元素集合，空的。
+' 替身 (stand-in)：IE 文档的元素集合，空的。
 Namespace mshtml
 
     Public Class HTMLElementCollection

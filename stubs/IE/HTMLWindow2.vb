@@ -1,4 +1,4 @@
-' 替身：IE 文档的窗口，没有脚本引擎，execScript 什么都不做。
+' 替身 (stand-in)：IE 文档的窗口，没有脚本引擎，execScript 什么都不做。
 Namespace mshtml
 
     Public Class HTMLWindow2

@@ -1,4 +1,4 @@
-' 替身：mshtml 的接口（IE 的文档对象，Windows 的 COM，这里没有）。只有程序用到的成员。
+' 替身 (stand-in)：mshtml 的接口（IE 的文档对象，Windows 的 COM，这里没有）。只有程序用到的成员。
 Namespace mshtml
 
     Public Interface IHTMLDocument2
