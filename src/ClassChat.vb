@@ -184,16 +184,14 @@ Public Class UserClass
     End Function
 
     ''' <summary>
-    ''' Updates the cached entry first and then persists it with an UPDATE on the row for jh_name. A
+    ''' Persists the value with an UPDATE on the row for jh_name and then updates the cached entry. A
     ''' key that Load_userdata did not cache is neither stored nor written.
     ''' </summary>
     Public Sub WriteData(key As String, value As String)
         Dim myres As UserDataTypeClass = Nothing
-        ' The cache changes before the database write, so if the UPDATE fails (its exception is
-        ' swallowed below) the cached value and the table disagree.
-        If DataMap.TryGetValue(key, myres) Then
-            myres.svalue = value
-        End If
+        ' The cache changes only after the UPDATE succeeds, so when it fails (its exception is
+        ' swallowed below) the cache keeps the table's value.
+        DataMap.TryGetValue(key, myres)
 
         If IsNothing(myres) Then
             ''表示没有，那就不保存了
@@ -224,6 +222,7 @@ Public Class UserClass
             mycom.Parameters.AddWithValue("?", If(value, ""))
             mycom.Parameters.AddWithValue("?", If(jh_name, ""))
             mycom.ExecuteNonQuery()
+            myres.svalue = value
             mycom.Dispose()
 
         Catch ex As Exception
@@ -407,9 +406,11 @@ Public Class Winsock
             cookies = Replace(cookies, ";;", ";", 1, -1, CompareMethod.Text)
 
             ' The appended CRLF pair ends the Cookie line and then the header block, so the POST
-            ' body, or nothing, follows.
-            If Mid(cookies, Len(cookies) - 2, 2) <> vbCrLf Then
+            ' body, or nothing, follows. Cookie text that already ends the line only gets the blank line.
+            If Right(cookies, 2) <> vbCrLf Then
                 cookies = cookies & vbCrLf & vbCrLf
+            ElseIf Right(cookies, 4) <> vbCrLf & vbCrLf Then
+                cookies = cookies & vbCrLf
             End If
         End If
         Dim HostIP As String = "Host: " & Host & vbCrLf
@@ -498,16 +499,16 @@ Public Class Winsock
             ''连接成功
             Dim stream1 As System.Net.Sockets.NetworkStream = mysocket.GetStream
             Dim ssl As System.Net.Security.SslStream = Nothing
-            If isHTTPS Then
-                ' The handshake uses Host as the server name and ValidateServerCertificate as the
-                ' check, so Host must match the server's certificate.
-                ssl = New System.Net.Security.SslStream(stream1, False, New System.Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateServerCertificate))
-                ssl.AuthenticateAsClient(Host)
-            End If
             Try
                 If isHTTPS Then
-                    ' On a send error, the message goes to errtext and strRetPage keeps whatever
-                    ' it held before.
+                    ' The handshake uses Host as the server name and ValidateServerCertificate as the
+                    ' check, so Host must match the server's certificate.
+                    ssl = New System.Net.Security.SslStream(stream1, False, New System.Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateServerCertificate))
+                    ssl.AuthenticateAsClient(Host)
+                End If
+                If isHTTPS Then
+                    ' On a handshake or send error, the message goes to errtext, the socket is
+                    ' closed and strRetPage keeps whatever it held before.
                     ssl.Write(sendbytes, 0, sendbytes.Length)
                 Else
                     stream1.Write(sendbytes, 0, sendbytes.Length)
@@ -516,6 +517,7 @@ Public Class Winsock
             Catch ex As Exception
                 errtext = ex.Source & "Message : " & ex.Message
                 Addmsg("发送错误")
+                mysocket.Close()
                 mysocket = Nothing ''表示错误关闭
                 Exit Sub
             End Try
@@ -599,9 +601,7 @@ Public Class Winsock
             strRetPage = "Unable to connect to host" & vbCrLf
         End If
 
-        If mysocket.Connected Then
-            mysocket.Close()
-        End If
+        mysocket.Close()
 
         myencode = Nothing
         Addmsg("完成")

@@ -219,9 +219,9 @@ Partial Public Class FormChat
 
 
     ''' <summary>
-    ''' Endless loop on its own thread: after 501 one-second sleeps (gg must exceed 500) it resets
+    ''' Loop on its own thread: after 501 one-second sleeps (gg must exceed 500) it resets
     ''' the counter and marshals FnosayOK onto the UI thread, so the call repeats about every 501
-    ''' seconds.
+    ''' seconds, until the window is closed.
     ''' </summary>
     Public Sub NoSay()
         Dim gg As Long = 0
@@ -230,7 +230,11 @@ Partial Public Class FormChat
             gg = gg + 1
             If gg > 500 Then
                 gg = 0
-                Me.Invoke(New Fnosay(AddressOf FnosayOK))
+                Try
+                    Me.Invoke(New Fnosay(AddressOf FnosayOK))
+                Catch ex As InvalidOperationException
+                    Exit Do ''窗口已关闭（ObjectDisposedException 也在这里）
+                End Try
             End If
         Loop
     End Sub

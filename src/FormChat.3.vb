@@ -118,6 +118,7 @@ Partial Public Class FormChat
         If pa1 < 0 Then pa1 = 0
         a = InStr(Sy, "{")
         B = InStr(Sy, "}")
+        If a <= 0 Or B <= a Then Exit Sub
         todo = Mid(Sy, a + 1, B - a - 1)
         If todo = "" Then Exit Sub
         ' Only these nine stat names are accepted; any other name ends the check silently.

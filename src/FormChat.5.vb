@@ -16,8 +16,7 @@ Partial Public Class FormChat
 
         Me.Invoke(New AutoSay_func(AddressOf AutoSay_func22), "disp")
         ' These fields are cleared every tick so an earlier message is never sent again. If
-        ' AutoSay_func22 rejects empty input, the background command below goes out with an empty
-        ' target and empty text.
+        ' AutoSay_func22 rejects empty input, they stay empty and no background command goes out.
         say_xxxx_data.towho = ""
         say_xxxx_data.sy = ""
         If OL.autosay_time = 0 Then
@@ -29,7 +28,7 @@ Partial Public Class FormChat
             ' In "say" mode, AutoSay_func22 either posts the message directly or, when background
             ' sending is on, fills say_xxxx_data for the command built below.
             Me.Invoke(New AutoSay_func(AddressOf AutoSay_func22), "say")
-            If OL.send_to_bg = True Then
+            If OL.send_to_bg = True And say_xxxx_data.sy <> "" Then
 
                 ' The command text has the form "/说话$ target&text". The tick then blocks the UI
                 ' thread, polling every 50 ms with DoEvents, until the worker reports finished. It
@@ -175,14 +174,14 @@ Partial Public Class FormChat
                 LastNum = 0
                 Exit Sub
             End If
-            ' Positions count from 1, as the inline note says. LastNum is held within 1 to the
+            ' Positions count from 1; the collection counts from 0. LastNum is held within 1 to the
             ' current count, and equal to the count means the last scan covered everything.
             If LastNum <= 0 Then LastNum = 1
             If LastNum > zu.length Then LastNum = 1
             If LastNum = zu.length Then Exit Sub  '5/29 16:21:35
             Dim i2 As Long
             For i2 = LastNum To zu.length
-                Dim a1 As mshtml.IHTMLElement = zu.item(i2) '可以为0 注意，以前是从0开始的，现在是1
+                Dim a1 As mshtml.IHTMLElement = zu.item(i2 - 1) '位置从1数，集合从0开始
                 Dim a As mshtml.IHTMLAnchorElement = a1
                 Dim href As String = a.href
                 ' Skipping an href equal to LastHref stops the same event from firing again when
@@ -237,7 +236,7 @@ Partial Public Class FormChat
             If LastNum = zu.length Then Exit Sub  '5/29 16:21:35
             Dim i2 As Long
             For i2 = LastNum To zu.length
-                Dim a1 As mshtml.IHTMLElement = zu.item(i2) '可以为0
+                Dim a1 As mshtml.IHTMLElement = zu.item(i2 - 1) '位置从1数，集合从0开始
                 Dim a As mshtml.IHTMLAnchorElement = a1
                 Dim href As String = a.href
                 If InStr(href, "javascript:parent.rndsj", CompareMethod.Binary) > 0 And href <> LastHref Then '防止连续多次执行
@@ -276,7 +275,7 @@ Partial Public Class FormChat
     End Sub
 
     ''' <summary>
-    ''' Needs at least five nested frames. The frame index is read from TextBox1. An index above the
+    ''' Needs at least five nested frames. The frame index is read from TextBox1. An index at or above the
     ''' frame count dumps the top-level document instead. The HTML is written to t1.txt in the
     ''' startup folder. A non-numeric index raises a conversion error, which is shown in a message
     ''' box.
@@ -291,7 +290,7 @@ Partial Public Class FormChat
             ' holds at that moment.
             Dim ln As Long = TextBox1.Text
             Dim h As String = ""
-            If ln > frl.length Then
+            If ln >= frl.length Then
                 Dim a3 = ds.all
                 h = CType(a3(0), Object).outerHTML
             Else
@@ -348,7 +347,7 @@ Partial Public Class FormChat
     End Sub
 
     ''' <summary>
-    ''' Works like ButtonGetHtml_Click, but takes the index from TextBox3 and refuses an index above
+    ''' Works like ButtonGetHtml_Click, but takes the index from TextBox3 and refuses an index at or above
     ''' the frame count. An index above 11 dumps the top-level document. The HTML is also shown in
     ''' FormDebug.
     ''' </summary>
@@ -358,7 +357,7 @@ Partial Public Class FormChat
             Dim xtregs = ds.frames
             Dim frl As Object = xtregs.Document.frames
             Dim ln As Long = TextBox3.Text
-            If CType(frl, Object).length < ln Then
+            If CType(frl, Object).length <= ln Then
                 MsgBox("没发那么多个框")
                 Exit Sub
             End If

@@ -38,10 +38,10 @@ Partial Public Class FormChat
             iscurrinputobj = isipu
         End If
 
-        ' Hotkeys are skipped only while a TextBox, RichTextBox or ComboBox of this form has
-        ' focus, so typing in them never fires an action. With no focused control, hotkeys stay
-        ' active.
-        If (fm Is Nothing OrElse (TypeOf fm IsNot TextBox AndAlso TypeOf fm IsNot RichTextBox AndAlso TypeOf fm IsNot ComboBox) Or iscurrinputobj = True) Then
+        ' Hotkeys are skipped while a TextBox, RichTextBox or ComboBox of this form, or an input
+        ' in the page, has focus, so typing in them never fires an action. With no focused
+        ' control, hotkeys stay active.
+        If (fm Is Nothing OrElse (TypeOf fm IsNot TextBox AndAlso TypeOf fm IsNot RichTextBox AndAlso TypeOf fm IsNot ComboBox) AndAlso iscurrinputobj = False) Then
             Dim listkj As String = ini_r("dongwu_control_hotkey", "", 1)
 
 
@@ -310,9 +310,9 @@ Partial Public Class FormChat
     End Function
 
     Sub execHTLM_Invoke(htmlstr As String)
-        ' Single quotes are escaped and CRLF becomes \n so the HTML fits inside the single-quoted
-        ' write('...') literal.
-        htmlstr = Replace(Replace(htmlstr, "'", "\'"), vbCrLf, "\n")
+        ' Backslashes, single quotes and line breaks are escaped so the HTML fits inside the
+        ' single-quoted write('...') literal.
+        htmlstr = EscapeJsString(htmlstr)
         execJS_Invoke("parent.song.document.open();parent.song.document.write('" & htmlstr & "');parent.song.document.close();")
     End Sub
 
@@ -323,17 +323,14 @@ Partial Public Class FormChat
     End Sub
 
     Function execJSret_Invoke(ss As String) As Object
-        Dim ret(1) As String
-        ret(0) = ss
-        Me.Invoke(New execJSret_dele(AddressOf execJSret), ret)
-        Return ret(1)
+        ' The script is started on the UI thread; this (worker) thread then waits for its result.
+        Dim ret As Task(Of String) = Me.Invoke(New execJSret_dele(AddressOf execJSret), ss)
+        Return ret.Result
     End Function
 
-    Async Sub execJSret(script As String, ret As String)
-        Me.ExecuteScriptAsync(script).ContinueWith(Sub(resultOjbect)
-                                                       ret = resultOjbect.Result
-                                                   End Sub, TaskScheduler.FromCurrentSynchronizationContext())
-    End Sub
+    Function execJSret(script As String) As Task(Of String)
+        Return Me.ExecuteScriptAsync(script)
+    End Function
 
     Async Sub execJS(script As String)
         Me.ExecuteScriptAsync(script)

@@ -93,7 +93,7 @@ Partial Public Class FormChat
     Public Delegate Sub StopAutoSay()
     Public Delegate Sub WritetoMsg0(ByVal msg As String)
     Public Delegate Sub execJS_dele(ByVal msg As String)
-    Public Delegate Sub execJSret_dele(ByVal msg As String, ByVal ret As String)
+    Public Delegate Function execJSret_dele(ByVal msg As String) As Task(Of String)
     Public Delegate Sub me_set_text(ByVal txt As String)
     Public Delegate Sub rndsj_funcok()
     Public Structure say_xxxx_type

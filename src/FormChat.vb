@@ -212,7 +212,7 @@ Partial Public Class FormChat
                (ByVal lpszUrlName As String, _
                 ByVal lpszCookieName As String, _
                 ByVal lpszCookieData As String, _
-                ByVal lpdwSize As Long) As Boolean
+                ByRef lpdwSize As Integer) As Boolean
 
     ''' <summary>
     ''' GetForegroundWindow returns the handle of the current foreground window. It returns

@@ -35,6 +35,8 @@ Public Class BrowserTests
         Assert.True(app.WaitFor(Function() app.Scripts().Skip(n).Any(Function(s) s.Contains("action=""lg.asp""") AndAlso Net.WebUtility.HtmlDecode(s).Contains("value=""拼命""") AndAlso s.Contains("parent.song.document.form.submit()"))))
         app.UI(Sub() app.Chat.Button12.PerformClick())
         Assert.True(app.WaitFor(Function() app.Scripts().Skip(n).Any(Function(s) Net.WebUtility.HtmlDecode(s).Contains("value=""出关"""))))
+        ' 脚本的结果交回给调用的线程
+        Assert.Equal("null", app.Chat.execJSret_Invoke("document.title"))
     End Sub
 
     <Fact>

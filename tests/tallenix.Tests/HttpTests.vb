@@ -73,6 +73,37 @@ Public Class HttpTests
     End Sub
 
     <Fact>
+    Public Sub CookieEndingWithALineBreakEndsTheHeaderOnce()
+        For Each ending As String In {vbCrLf, vbCrLf & vbCrLf}
+            Dim sock As New Winsock
+            sock.Url = "/cookie-test.asp"
+            sock.method = "POST"
+            sock.InputData = "a=1"
+            sock.cookies = "jhsid=x" & ending
+            sock.SockExe()
+            Assert.Equal("a=1", app.LastRequest("/cookie-test.asp").Body)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FailedHttpsHandshakeEndsTheRequest()
+        Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 443)
+        server.Start()
+        Dim th As New Thread(Sub() server.AcceptTcpClient().Close())
+        th.IsBackground = True
+        th.Start()
+        Dim before As Long = SockCont.sockCont
+        isHTTPS = True
+        Try
+            app.Chat.SockExe2("/chat/online.asp?https", "GET", "", "", "", 5)
+        Finally
+            isHTTPS = False
+            server.Stop()
+        End Try
+        Assert.Equal(before, SockCont.sockCont)
+    End Sub
+
+    <Fact>
     Public Sub ChatLinesArePolledAndItemOffersAnswered()
         app.Enter()
         Dim other As String = app.OtherLogin("玩家乙")

@@ -129,8 +129,10 @@ Public Class QuickTests
         app.Chat.Case_todo("(体力>1){if-zero}")
         app.Chat.Case_todo("(力气>1){if-unknown}")
         app.Chat.Case_todo("银两>1{if-noparen}")
+        app.Chat.Case_todo("(银两>500)if-nobrace")
+        app.Chat.Case_todo("(银两>500)}if-reversed{")
         Assert.Equal(1, Said("if-yes"))
-        Assert.Equal(0, Said("if-no") + Said("if-zero") + Said("if-unknown") + Said("if-noparen"))
+        Assert.Equal(0, Said("if-no") + Said("if-zero") + Said("if-unknown") + Said("if-noparen") + Said("if-nobrace") + Said("if-reversed"))
     End Sub
 
     <Fact>
