@@ -1,4 +1,4 @@
-Imports System.Text
+﻿Imports System.Text
 
 <Collection("app")>
 Public Class HttpTests
@@ -92,15 +92,18 @@ Public Class HttpTests
         Dim th As New Thread(Sub() server.AcceptTcpClient().Close())
         th.IsBackground = True
         th.Start()
-        Dim before As Long = SockCont.sockCont
+        Dim sock As New Winsock
+        sock.Url = "/chat/online.asp?https"
+        sock.method = "GET"
         isHTTPS = True
         Try
-            app.Chat.SockExe2("/chat/online.asp?https", "GET", "", "", "", 5)
+            sock.SockExe()
         Finally
             isHTTPS = False
             server.Stop()
         End Try
-        Assert.Equal(before, SockCont.sockCont)
+        Assert.NotEqual("", sock.errtext)
+        Assert.Equal("", sock.strRetPage)
     End Sub
 
     <Fact>
