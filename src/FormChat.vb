@@ -236,7 +236,7 @@ Partial Public Class FormChat
     ''' Code running on a separate Thread must not touch the form's controls directly. It has to
     ''' marshal to the UI thread through Invoke or BeginInvoke.
     ''' </summary>
-    Public TTnewThrad As Thread
+    Public TTnewThread As Thread
     Public FormICO As FormIco
 
 #End Region

@@ -337,7 +337,7 @@ Partial Public Class FormChat
         DATA = Trim(lg)
         DATA = "bhfs=" & URLEncode(DATA) & "&Submit=" & URLEncode("提交")
         s = SockExe2("/chat/lg.asp", "POST", DATA, "http://%host%/chat/lg.asp", "</html>##</script>##", 5)
-        Show_alertMess(s) : Call execHTLM_Invoke(s)
+        Show_alertMess(s) : Call execHTML_Invoke(s)
     End Sub
     Private Sub LG_baohu_func2(ByVal lg As String)
         '使用客户端做动态修改js来代写html

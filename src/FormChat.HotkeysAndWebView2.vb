@@ -309,7 +309,7 @@ Partial Public Class FormChat
         Return jsonValue
     End Function
 
-    Sub execHTLM_Invoke(htmlstr As String)
+    Sub execHTML_Invoke(htmlstr As String)
         ' Backslashes, single quotes and line breaks are escaped so the HTML fits inside the
         ' single-quoted write('...') literal.
         htmlstr = EscapeJsString(htmlstr)

@@ -351,9 +351,9 @@ Partial Public Class FormChat
             script.text = netstring
         Next
         If sjjh_nogetttnew = "true" Then
-            TTnewThrad = New Thread(New ThreadStart(AddressOf GetTTnew))
-            TTnewThrad.IsBackground = True
-            TTnewThrad.Start()
+            TTnewThread = New Thread(New ThreadStart(AddressOf GetTTnew))
+            TTnewThread.IsBackground = True
+            TTnewThread.Start()
         End If
         clear_jhchat0 = 15
         Timer3.Enabled = True
